@@ -1,0 +1,2 @@
+''' <summary>Raise Event 'SelectedIndexChanged' for Control</summary>
+Public Delegate Sub SelectionChangedEventHandler(sender As Object, eventArgs As SelectionChangedEventArgs)
