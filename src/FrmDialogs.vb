@@ -12,9 +12,10 @@ Friend Class FrmDialogs
         End If
 
         ' Hidden rather than closed, because ShowDialog blocks this handler until the main window
-        ' closes.
+        ' closes; closing this start-up form then ends the program.
         Me.Visible = False
         FrmMain.DefInstance.ShowDialog()
+        Me.Close()
     End Sub
 
 #Region "Upgrade Support "

@@ -220,6 +220,22 @@ Public Class FrmMente
 
     End Sub
 
+    ''' <summary>
+    ''' Packs the capture ApriPath\Temp\TempFig.jpg into ApriPath\Tmp\ImageVB6.ZIP for DataAdd.
+    ''' </summary>
+    Sub Image_Data_ZIP()
+        Using zip As ZipArchive = ZipFile.Open(ApriPath & "\Tmp\ImageVB6.ZIP", ZipArchiveMode.Create)
+            zip.CreateEntryFromFile(ApriPath & "\Temp\TempFig.jpg", "TempFig.jpg")
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Packs the chosen solution's folder Dir_Path into ApriPath\Tmp\VB6.ZIP for DataAdd.
+    ''' </summary>
+    Sub Source_Data_ZIP()
+        ZipFile.CreateFromDirectory(Dir_Path, ApriPath & "\Tmp\VB6.ZIP")
+    End Sub
+
     Private Sub Back_cmd_Click(sender As Object, e As EventArgs) Handles Back_cmd.Click
         Me.Close()
     End Sub

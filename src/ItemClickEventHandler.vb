@@ -4,3 +4,6 @@
 ''' </summary>
 Public Delegate Sub ItemClickEventHandler(sender As Object, eventArgs As ItemClickEventArgs)
 #End Region
+Public Class ItemClickEventArgs
+    Inherits EventArgs
+End Class
