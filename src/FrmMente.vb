@@ -70,17 +70,21 @@ Public Class FrmMente
 
                 ' The capture is written to the same path that ImageFileName holds.
                 ' FixedAspectRatioResizing reads it back from there.
-                PictureSave.Image.Save(ApriPath & "\Temp\TempFig.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                Using fs As New FileStream(ApriPath & "\Temp\TempFig.jpg", FileMode.Create)
+                    PictureSave.Image.Save(fs, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
                 Application.DoEvents()
 
-                If PictureSave.Width > 1000 Then
+                If PictureSave.Image.Width > 1000 Then
                     PictureSave.Image = Nothing
                     PictureSave.Width = 10
                     PictureSave.Height = 10
 
                     PictureSave.Image = FixedAspectRatioResizing(ImageFileName)
                     Call Kill(ApriPath & "\Temp\TempFig.jpg")
-                    PictureSave.Image.Save(ApriPath & "\Temp\TempFig.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Using fs As New FileStream(ApriPath & "\Temp\TempFig.jpg", FileMode.Create)
+                        PictureSave.Image.Save(fs, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    End Using
                     Application.DoEvents()
                 End If
 
@@ -477,9 +481,9 @@ Public Class FrmMente
 
         File_Name = lvItem.Text
 
-        FilePath = tvFolders.SelectedNode.FullPath & "\" & lvItem.Text
+        FilePath = tvFolders.SelectedNode.Name & "\" & lvItem.Text
 
-        Dir_Path = tvFolders.SelectedNode.FullPath
+        Dir_Path = tvFolders.SelectedNode.Name
         TmpDir = Dir_Path
 
         Dim tmp_str As String = Replace(File_Name, ".sln", ".vbproj")

@@ -34,7 +34,7 @@ End Enum
 ''' </summary>
 Module Function_App
     ''' <summary>The program's own folder; the forms append "\Temp\...", "\Tmp\..." to it.</summary>
-    Public ApriPath As String = IO.Path.GetDirectoryName(GetType(Function_App).Assembly.Location)
+    Public ApriPath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
     ''' <summary>
     ''' The database beside the program, written with "/" only, so that the VB runtime and
     ''' SQLite's native library open the same file.

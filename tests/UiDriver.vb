@@ -22,11 +22,11 @@ Module UiDriver
     End Sub
 
     ''' <summary>
-    ''' Runs start, which may block in a modal loop, and hands every window that shows meanwhile
+    ''' Runs start, which may block in a modal loop, and hands every window that newly shows meanwhile
     ''' once to answer; answer runs from the message loop, so it may open further modal windows.
     ''' </summary>
     Sub Drive(ByVal start As Action, ByVal answer As Action(Of Form))
-        Dim seen As New HashSet(Of Form)
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim poll As New Timer With {.Interval = 50}
         AddHandler poll.Tick, Sub()
                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -45,11 +45,13 @@ Module UiDriver
 
     ''' <summary>
     ''' Runs start, closes each message box and other window it opens, and returns the message
-    ''' boxes' texts, or each other window's type name, in the order they showed.
+    ''' boxes' texts, or each other window's type name, in the order they showed; look sees each
+    ''' window before it closes.
     ''' </summary>
-    Function Messages(ByVal start As Action) As List(Of String)
+    Function Messages(ByVal start As Action, Optional ByVal look As Action(Of Form) = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Drive(start, Sub(f)
+                         If look IsNot Nothing Then look(f)
                          Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                          shown.Add(If(text Is Nothing, f.GetType().Name, CStr(text.GetValue(f))))
                          f.Close()
