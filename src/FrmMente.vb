@@ -514,7 +514,7 @@ Public Class FrmMente
 
         Using tbl As DataTable = conn.GetSchema("Tables")
             For n As Integer = 0 To tbl.Rows.Count - 1
-                If tbl.Rows(n).ItemArray(tbl.Columns.IndexOf("TABLE_TYPE")).ToString = "TABLE" Then
+                If tbl.Rows(n).ItemArray(tbl.Columns.IndexOf("TABLE_TYPE")).ToString = "table" Then
                     ComboBoxTables.Items.Add(tbl.Rows(n).ItemArray(tbl.Columns.IndexOf("TABLE_NAME")).ToString)
                 End If
             Next
@@ -533,7 +533,7 @@ Public Class FrmMente
             conn.Open()
             Using tbl As DataTable = conn.GetSchema("Tables")
                 For n As Integer = 0 To tbl.Rows.Count - 1
-                    If tbl.Rows(n).ItemArray(tbl.Columns.IndexOf("TABLE_TYPE")).ToString = "TABLE" Then
+                    If tbl.Rows(n).ItemArray(tbl.Columns.IndexOf("TABLE_TYPE")).ToString = "table" Then
                         ComboBoxTables.Items.Add(tbl.Rows(n).ItemArray(tbl.Columns.IndexOf("TABLE_NAME")).ToString)
                     End If
                 Next
@@ -548,11 +548,15 @@ Public Class FrmMente
             adapter.Fill(dtMain)
             ' AutoNO is made read-only so the grid cannot change the key column.
             dtMain.Columns("AutoNO").ReadOnly = True
+            ' The columns that データの表示 added give way to the table's, which are bound without
+            ' AllCells sizing (Mono's DataGridView throws while binding with it).
+            DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+            DataGridView1.Columns.Clear()
             DataGridView1.DataSource = dtMain
         End If
     End Sub
 
-    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs)
+    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
         If dtMain.Columns(e.ColumnIndex).DataType Is GetType(Int64) Or dtMain.Columns(e.ColumnIndex).DataType Is GetType(Int32) Or dtMain.Columns(e.ColumnIndex).DataType Is GetType(Int16) Then
             Dim r As Rectangle = DataGridView1.GetColumnDisplayRectangle(e.ColumnIndex, False)
             Dim r2 As Rectangle = DataGridView1.GetRowDisplayRectangle(e.RowIndex, False)
@@ -561,7 +565,7 @@ Public Class FrmMente
         End If
     End Sub
 
-    Private Sub DataGridView1_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub DataGridView1_MouseDown(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDown
         ToolTip1.Hide(DataGridView1)
     End Sub
 
@@ -592,7 +596,11 @@ Public Class FrmMente
         conn.Open()
 
         DataGridView1.AutoGenerateColumns = True
-        DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
+        ' The columns are replaced on each click, also those of a table that ButtonOK bound, and
+        ' added before AllCells sizing is switched on.
+        DataGridView1.DataSource = Nothing
+        DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+        DataGridView1.Columns.Clear()
 
         ' Cols(7) has eight elements, indexes 0 to 7, one for each table column.
         Dim Cols(7) As DataGridViewTextBoxColumn
@@ -614,6 +622,7 @@ Public Class FrmMente
         Cols(7) = New DataGridViewTextBoxColumn With {.HeaderText = "Memo3"}
 
         DataGridView1.Columns.AddRange(Cols)
+        DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         DataGridView1.Rows.Clear()
 
         Dim command As SQLiteCommand = New SQLiteCommand("select * FROM ImagenetTM17 order by AutoNO", conn)

@@ -8,6 +8,21 @@ Module Fixtures
         IO.File.Copy(ApriPath & "/SPVB17.db", DB_Path, True)
     End Sub
 
+    ''' <summary>Adds rows File_001.jpg, File_002.jpg, ... as DataAdd names them; vbp is each row's VBP.</summary>
+    Sub AddRows(ParamArray ByVal vbp As Byte()())
+        Using cn As New SQLiteConnection("Data Source=" & DB_Path & ";Version=3;")
+            cn.Open()
+            For i As Integer = 0 To vbp.Length - 1
+                Using insert As New SQLiteCommand("INSERT INTO ImagenetTM17 (category, BinData, FileName, VBP, Memo1, Memo2, Memo3) VALUES ('MENU', @BinData, @FileName, @VBP, 'Demo.vbproj', 'note', 'Demo')", cn)
+                    insert.Parameters.AddWithValue("@BinData", New Byte() {1, 2})
+                    insert.Parameters.AddWithValue("@FileName", String.Format("File_{0:D3}.jpg", i + 1))
+                    insert.Parameters.AddWithValue("@VBP", vbp(i))
+                    insert.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
     Function Query(ByVal sql As String) As DataTable
         Dim table As New DataTable
         Using cn As New SQLiteConnection("Data Source=" & DB_Path & ";Version=3;"), adapter As New SQLiteDataAdapter(sql, cn)
