@@ -17,7 +17,8 @@ Module UiDriver
                                        End Sub)
         ui.SetApartmentState(Threading.ApartmentState.STA)
         ui.Start()
-        ui.Join()
+        ' A window that no answer closes would hold the run for good.
+        If Not ui.Join(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("the forms did not close")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
