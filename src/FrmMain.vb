@@ -5,6 +5,9 @@ Friend Class FrmMain
 
     Private Sub Mente_cmd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mente_cmd.Click
         FrmMente.ShowDialog()
+        ' Mono's message boxes stay owned by the screen they were shown over; a disposed screen
+        ' lets their finalizers run at exit without laying it out again.
+        FrmMente.Dispose()
     End Sub
 
 #Region "Upgrade Support "
