@@ -56,6 +56,7 @@ Module Function_App
         Dim lines As New List(Of String)
         If IO.File.Exists(FileName) Then lines.AddRange(IO.File.ReadAllLines(FileName))
         Dim inSection As Boolean = False
+        Dim keyAt As Integer = -1
         ' Where a new key goes: after the last non-blank line of the section.
         Dim insertAt As Integer = -1
         For i As Integer = 0 To lines.Count - 1
@@ -65,19 +66,22 @@ Module Function_App
                 inSection = StrComp(Trim(Mid(strLine, 2, Len(strLine) - 2)), Section, CompareMethod.Text) = 0
                 If inSection Then insertAt = i + 1
             ElseIf inSection AndAlso strLine <> "" Then
-                If InStr(strLine, "=") > 1 AndAlso StrComp(Trim(Left(strLine, InStr(strLine, "=") - 1)), Key, CompareMethod.Text) = 0 Then
-                    lines(i) = Key & "=" & Value
-                    IO.File.WriteAllLines(FileName, lines)
-                    Exit Sub
-                End If
                 insertAt = i + 1
+                If InStr(strLine, "=") > 1 AndAlso StrComp(Trim(Left(strLine, InStr(strLine, "=") - 1)), Key, CompareMethod.Text) = 0 Then
+                    keyAt = i
+                    Exit For
+                End If
             End If
         Next
-        If insertAt < 0 Then
-            lines.Add("[" & Section & "]")
-            insertAt = lines.Count
+        If keyAt >= 0 Then
+            lines(keyAt) = Key & "=" & Value
+        Else
+            If insertAt < 0 Then
+                lines.Add("[" & Section & "]")
+                insertAt = lines.Count
+            End If
+            lines.Insert(insertAt, Key & "=" & Value)
         End If
-        lines.Insert(insertAt, Key & "=" & Value)
         IO.File.WriteAllLines(FileName, lines)
     End Sub
 End Module
