@@ -214,7 +214,7 @@ Public Class SHAPES
                 Case Style_Value.Gradient
                     ' The brush covers the whole client rectangle; FillRegion limits the painted
                     ' area to the shape.
-                    Dim grad As New LinearGradientBrush(New Rectangle(0, 0, Width, Height), Me.m_gColor1, Me.m_gcolor2, CSng(Me.m_gmode))
+                    Dim grad As New LinearGradientBrush(New Rectangle(0, 0, Width, Height), Me.m_gColor1, Me.m_gcolor2, CType(Me.m_gmode, System.Drawing.Drawing2D.LinearGradientMode))
 
                     e.Graphics.FillRegion(grad, Region)
 
@@ -282,7 +282,7 @@ Public Class SHAPES
 #Region "Fill Style"
     Private Sub Paintgradient()
         Try
-            Dim grad As New LinearGradientBrush(New Rectangle(0, 0, Width, Height), Me.m_gColor1, Me.m_gcolor2, CSng(Me.m_gmode))
+            Dim grad As New LinearGradientBrush(New Rectangle(0, 0, Width, Height), Me.m_gColor1, Me.m_gcolor2, CType(Me.m_gmode, System.Drawing.Drawing2D.LinearGradientMode))
             ' CreateGraphics draws immediately, outside the paint cycle. OnPaint paints the same
             ' fill again on the next repaint.
             Dim e = CreateGraphics()

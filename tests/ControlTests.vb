@@ -88,6 +88,24 @@ Public Class ControlTests
     End Sub
 
     <Fact>
+    Sub ShapesShadeAlongTheirGradientMode()
+        RunUI(Sub()
+                  Dim shape As New SHAPES With {.Size = New Size(100, 120), .Shape = Shape_Value.Rectangle, .Style = Style_Value.Gradient,
+                                                .Gradient_Color_1 = Color.Gold, .Gradient_Color_2 = Color.OrangeRed}
+                  shape.Gradient_Mode = LinearGradientMode.Vertical
+                  Dim shot As Bitmap = Painted(shape)
+                  Assert.NotEqual(shot.GetPixel(50, 2), shot.GetPixel(50, 117))
+                  Assert.Equal(shot.GetPixel(2, 60), shot.GetPixel(97, 60))
+
+                  shape.Gradient_Mode = LinearGradientMode.Horizontal
+                  shot = Painted(shape)
+                  Assert.NotEqual(shot.GetPixel(2, 60), shot.GetPixel(97, 60))
+                  Assert.Equal(shot.GetPixel(50, 2), shot.GetPixel(50, 117))
+                  shape.Dispose()
+              End Sub)
+    End Sub
+
+    <Fact>
     Sub ImagepositionFitsAndCentresTallAndWideImages()
         RunUI(Sub()
                   Dim panel As New Panel
