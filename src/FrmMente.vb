@@ -35,6 +35,7 @@ Public Class FrmMente
         Else
             MsgBox(".slnファイルを指定して下さい。")
             Step3_cmd.Enabled = True
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -45,8 +46,8 @@ Public Class FrmMente
             Step3_cmd.Enabled = True
         Else
             Step4_cmd.Enabled = True
-            Me.Cursor = Cursors.Default
         End If
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -88,6 +89,10 @@ Public Class FrmMente
                     Application.DoEvents()
                 End If
 
+            Else
+                Me.Cursor = Cursors.Default
+                MsgBox("画面コピーを取得して下さい。")
+                Exit Sub
             End If
 
             DataAdd()
@@ -109,8 +114,6 @@ Public Class FrmMente
 
         Dim imgStream As New FileStream(imageFilePath, FileMode.Open, FileAccess.Read)
         Dim img As Image = Image.FromStream(imgStream)
-
-        imgStream.Close()
 
 
         ' Both sides are halved with integer division, so the scale is about 0.5. 1920x1080
@@ -134,6 +137,8 @@ Public Class FrmMente
         g.DrawImage(img, 0, 0, newSize.Width, newSize.Height)
         g.Dispose()
         img.Dispose()
+        ' The image reads from the stream until it is disposed.
+        imgStream.Close()
 
         GC.Collect()
         Return canvas
@@ -166,10 +171,11 @@ Public Class FrmMente
         CM = Cn.CreateCommand()
 
         'SQL文を代入し、実行する。
-        CM.CommandText = "SELECT COUNT(*) FROM ImagenetTM17"
+        CM.CommandText = "SELECT IFNULL(MAX(CAST(SUBSTR(FileName, 6) AS INTEGER)), 0) FROM ImagenetTM17"
 
-        ' The new FileName number is the row count plus one, not AutoNO. With 41 rows the name is
-        ' "File_042.jpg". D3 pads to at least three digits, so row 1000 gives "File_1000.jpg".
+        ' The new FileName number is one past the highest in use, not AutoNO, so a deleted record's
+        ' gap is not filled: after "File_041.jpg" the name is "File_042.jpg". D3 pads to at least
+        ' three digits, so after 999 comes "File_1000.jpg".
         Dim count As Integer = CM.ExecuteScalar() + 1
         ' オブジェクトの破棄
         CM.Dispose()
@@ -182,7 +188,7 @@ Public Class FrmMente
 
         Dim stream1 = New FileStream(ApriPath & "\Tmp\ImageVB6.ZIP", FileMode.Open, FileAccess.Read)
         Dim binaryData As Byte()
-        Array.Resize(binaryData, stream1.Length + 1)
+        Array.Resize(binaryData, stream1.Length)
         stream1.Read(binaryData, 0, stream1.Length)
         stream1.Close()
         command.Parameters("@BinData").Value = binaryData
@@ -195,7 +201,7 @@ Public Class FrmMente
 
         Dim stream = New FileStream(ApriPath & "\Tmp\VB6.ZIP", FileMode.Open, FileAccess.Read)
         Dim vbpData As Byte()
-        Array.Resize(vbpData, stream.Length + 1)
+        Array.Resize(vbpData, stream.Length)
         stream.Read(vbpData, 0, stream.Length)
         stream.Close()
         Debug.WriteLine("File_" & String.Format("{0:D3}", count) & ".jpg")
@@ -215,6 +221,7 @@ Public Class FrmMente
         command.ExecuteNonQuery()
         'オブジェクトの破棄
         command.Dispose()
+        Cn.Close()
 
 
         ''一時ファイルの削除
@@ -308,8 +315,9 @@ Public Class FrmMente
     Private Sub TvFolders_AfterExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) _
       Handles tvFolders.AfterExpand
 
+        ' A child already filled on an earlier expand keeps its nodes.
         For Each child As TreeNode In e.Node.Nodes
-            AddChildNodes(child, False)
+            If child.Nodes.Count = 0 Then AddChildNodes(child, False)
         Next
     End Sub
 
@@ -498,17 +506,16 @@ Public Class FrmMente
 
     Private Sub DB_CREATE_cmd_Click(sender As Object, e As EventArgs) Handles DB_CREATE_cmd.Click
 
-        ' This deletes the existing database file and every record in it. Kill raises an error if
-        ' the file does not exist, and then no table is created.
-        Kill(DB_Path)
+        ' This deletes the existing database file and every record in it, if there is one.
+        If File.Exists(DB_Path) Then Kill(DB_Path)
 
         conn = New SQLiteConnection With {.ConnectionString = "Version=3;Data Source=" & DB_Path & ";"}
         conn.Open()
 
         cmd = conn.CreateCommand()
         ' SQLite does not enforce the lengths in TEXT(n), so the limits here apply only by
-        ' convention.
-        cmd.CommandText = "CREATE TABLE ImagenetTM17 (AutoNO COUNTER PRIMARY KEY, category TEXT(4), BinData BLOB , FileName TEXT(50), VBP BLOB , Memo1 TEXT(50), Memo2 TEXT(50), Memo3 TEXT(50) )"
+        ' convention. INTEGER PRIMARY KEY makes AutoNO the rowid, numbered on each insert.
+        cmd.CommandText = "CREATE TABLE ImagenetTM17 (AutoNO INTEGER PRIMARY KEY, category TEXT(4), BinData BLOB , FileName TEXT(50), VBP BLOB , Memo1 TEXT(50), Memo2 TEXT(50), Memo3 TEXT(50) )"
 
         cmd.ExecuteNonQuery()
 
@@ -538,10 +545,11 @@ Public Class FrmMente
                     End If
                 Next
             End Using
+            conn.Close()
         Else
             ' The table name is bracket-quoted with "]" doubled, so a name containing "]" stays
-            ' one identifier. This branch uses the conn opened by an earlier click made with no
-            ' table selected.
+            ' one identifier. This branch uses the conn of an earlier click, which Fill opens and
+            ' closes again.
             adapter = New SQLiteDataAdapter("SELECT * FROM [" & Replace(ComboBoxTables.SelectedItem.ToString, "]", "]]") & "]", conn)
             Dim builder As SQLiteCommandBuilder = New SQLiteCommandBuilder(adapter)
             dtMain = New DataTable()
@@ -583,6 +591,7 @@ Public Class FrmMente
         command.ExecuteNonQuery()
         'オブジェクトの破棄
         command.Dispose()
+        conn.Close()
         MsgBox("File_" & TextBox1.Text & ".jpg　が削除されました。")
         TextBox1.Text = String.Empty
     End Sub
@@ -635,7 +644,7 @@ Public Class FrmMente
                 Dim row As New DataGridViewRow
 
                 row.CreateCells(DataGridView1)
-                row.Cells(0).Value = Format$("000", i)
+                row.Cells(0).Value = Format$(i, "000")
                 row.Cells(1).Value = CStr(dr("category"))
                 ' The two BLOB columns are shown as empty text, not as bytes.
                 row.Cells(2).Value = String.Empty
@@ -652,7 +661,9 @@ Public Class FrmMente
         End If
 
         'オブジェクトの破棄
+        dr.Close()
         command.Dispose()
+        conn.Close()
         MsgBox("DB登録データが表示されました。")
 
     End Sub
@@ -683,7 +694,9 @@ Public Class FrmMente
             MsgBox("レコードがありません")
         End If
         'オブジェクトの破棄
+        dr.Close()
         command.Dispose()
+        conn.Close()
         MsgBox("データの確認が終了しました。")
 
     End Sub

@@ -345,6 +345,12 @@ Public Class MyButton
                 End If
         End Select
 
+        MouseHover1.Dispose()
+        MouseLeave1.Dispose()
+        MouseLeave2.Dispose()
+        MouseHoverFont.Dispose()
+        MouseDown1.Dispose()
+        TextLocation.Dispose()
     End Sub
 
     Protected Overrides Sub OnMouseEnter(e As EventArgs)

@@ -146,7 +146,11 @@ Public Class SHAPES
             gp.AddPolygon(pointArray)
             ' The Region clips both painting and mouse hit-testing to the polygon, so clicks
             ' outside the shape do not reach this control.
+            Dim replaced As Region = Region
             Region = New Region(gp)
+            ' The Region it replaces is no longer used, so it is freed here.
+            If replaced IsNot Nothing Then replaced.Dispose()
+            gp.Dispose()
         Catch ex As Exception
 
         End Try
@@ -160,7 +164,10 @@ Public Class SHAPES
             Dim rc As New Rectangle(0, 0, Width, Height)
             gp.AddEllipse(rc)
 
+            Dim replaced As Region = Region
             Region = New Region(gp)
+            If replaced IsNot Nothing Then replaced.Dispose()
+            gp.Dispose()
         Catch ex As Exception
 
         End Try
@@ -178,7 +185,10 @@ Public Class SHAPES
                 New Point(0, Height)
             }
             gp.AddPolygon(pointArray)
+            Dim replaced As Region = Region
             Region = New Region(gp)
+            If replaced IsNot Nothing Then replaced.Dispose()
+            gp.Dispose()
         Catch ex As Exception
 
         End Try
@@ -192,7 +202,10 @@ Public Class SHAPES
             Dim rc As New Rectangle(0, 0, Width, Height)
 
             gp.AddRectangle(rc)
+            Dim replaced As Region = Region
             Region = New Region(gp)
+            If replaced IsNot Nothing Then replaced.Dispose()
+            gp.Dispose()
         Catch ex As Exception
 
         End Try
@@ -211,12 +224,14 @@ Public Class SHAPES
                 Case Style_Value.Solid
                     Dim sol As New SolidBrush(MyBase.BackColor)
                     e.Graphics.FillRegion(sol, Region)
+                    sol.Dispose()
                 Case Style_Value.Gradient
                     ' The brush covers the whole client rectangle; FillRegion limits the painted
                     ' area to the shape.
                     Dim grad As New LinearGradientBrush(New Rectangle(0, 0, Width, Height), Me.m_gColor1, Me.m_gcolor2, CType(Me.m_gmode, System.Drawing.Drawing2D.LinearGradientMode))
 
                     e.Graphics.FillRegion(grad, Region)
+                    grad.Dispose()
 
             End Select
         Catch ex As Exception
@@ -287,6 +302,8 @@ Public Class SHAPES
             ' fill again on the next repaint.
             Dim e = CreateGraphics()
             e.FillRegion(grad, Region)
+            e.Dispose()
+            grad.Dispose()
         Catch ex As Exception
 
         End Try
@@ -296,6 +313,8 @@ Public Class SHAPES
             Dim sol As New SolidBrush(MyBase.BackColor)
             Dim e = CreateGraphics()
             e.FillRegion(sol, Region)
+            e.Dispose()
+            sol.Dispose()
         Catch ex As Exception
 
         End Try

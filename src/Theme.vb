@@ -136,8 +136,8 @@ Public Class Theme
         Win2Width = hWnd.Width
         Win2Height = hWnd.Height
 
-        ' Builds the shape one pixel row at a time, with the size taken from the form but applied
-        ' to this control's window. CreateRectRgn leaves out the right and bottom edges, so each
+        ' Builds the form's shape one pixel row at a time, with the size taken from the form.
+        ' CreateRectRgn leaves out the right and bottom edges, so each
         ' rect is one row high. At width 339, row 0 spans x 239 to 329. Rows 0 to 12 cover only
         ' the right-hand part, and the left end steps outward row by row.
         hRgn = CreateRectRgn(Win2Width - 100, 0, Win2Width - 9, 1)
@@ -298,12 +298,13 @@ Public Class Theme
         CombineRgn(hRgn, hRgn, tRgn, 2)
         DeleteObject(tRgn)
 
-        SetWindowRgn(Me.Handle.ToInt32(), hRgn, True)
+        ' Once SetWindowRgn succeeds the window owns the region, so only a refused one is freed.
+        Dim applied As Integer = SetWindowRgn(hWnd.Handle.ToInt32(), hRgn, True)
 
         ' Starts hover polling of the buttons.
         TimerTheme.Enabled = True
 
-        DeleteObject(hRgn)
+        If applied = 0 Then DeleteObject(hRgn)
     End Sub
     Public Property MaxButton() As Boolean
         Get

@@ -4,7 +4,8 @@
  * SetWindowRgn, GetCursorPos and WindowFromPoint (user32). The build compiles it into the output
  * folder as libwinapi.so on non-Windows builds, and App.config maps gdi32 and user32 to it.
  * A region is its bounding rectangle; each gets a fresh handle until DeleteObject frees it.
- * SetWindowRgn succeeds, and the pointer stands at 0,0 over no window of the program.
+ * SetWindowRgn succeeds and, as the system does, takes over the region: it is freed at once.
+ * The pointer stands at 0,0 over no window of the program.
  */
 #define MAX_REGIONS 4096
 #define RGN_OR 2
@@ -47,6 +48,7 @@ int DeleteObject(int handle)
 
 int SetWindowRgn(int window, int region, int redraw)
 {
+    DeleteObject(region);
     return 1;
 }
 

@@ -85,13 +85,17 @@ Public Class DatabaseTests
     <Fact>
     Sub CreateLeavesAnEmptyTableEachTime()
         UseDatabaseCopy()
-        AddRows(Zip)
+        ' The first click finds no database file, as on first use.
+        IO.File.Delete(DB_Path)
         RunUI(Sub()
                   Dim mente As New FrmMente
                   mente.Show()
                   For Each click In {1, 2}
                       Assert.Equal({"DB Create END"}, Messages(Sub() mente.DB_CREATE_cmd.PerformClick()))
                       Assert.Equal(0, Query("SELECT * FROM ImagenetTM17").Rows.Count)
+                      ' Rows added without AutoNO, as DataAdd adds them, are numbered.
+                      AddRows(Zip, Zip)
+                      Assert.Equal({1L, 2L}, Query("SELECT AutoNO FROM ImagenetTM17").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
                   Next
                   mente.Dispose()
               End Sub)

@@ -21,6 +21,9 @@ Public Class RegistrationTests
     <Fact>
     Sub Step4RegistersCaptureAndSolution()
         UseDatabaseCopy()
+        ' A deleted record leaves a gap: File_001.jpg is gone and File_002.jpg stays.
+        AddRows(New Byte() {}, New Byte() {})
+        Query("DELETE FROM ImagenetTM17 WHERE FileName = 'File_001.jpg'")
         Dim root As String = MakeSolutionFolder()
         RunUI(Sub()
                   Dim mente As New FrmMente
@@ -28,7 +31,7 @@ Public Class RegistrationTests
                   SelectFolder(mente, root & "/Demo")
                   Assert.Equal({"Demo.vbproj"}, PickFile(mente, "Demo.sln"))
                   mente.Comment.Text = "menu sample"
-                  For Each number In {"001", "002"}
+                  For Each number In {"003", "004"}
                       mente.In_TypeStyle.SelectedIndex = 0
                       mente.In_TypeStyle.SelectedItem = "メニュー"
                       Assert.Empty(Messages(Sub() mente.Step3_cmd.PerformClick()))
@@ -43,10 +46,16 @@ Public Class RegistrationTests
                       Assert.Equal(600, previewWidth)
                       Assert.Equal("File_" & number & ".jpg", Query("SELECT FileName FROM ImagenetTM17").Rows.Cast(Of DataRow).Last()(0))
                   Next
+                  ' Expanding the temp folder again lists the solution's folder once.
+                  Dim folder As TreeNode = DirectCast(mente.Controls("tvFolders"), TreeView).SelectedNode.Parent
+                  folder.Parent.Collapse()
+                  folder.Parent.Expand()
+                  Assert.Equal({"Demo"}, folder.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
                   mente.Dispose()
               End Sub)
 
-        Dim row As DataRow = Query("SELECT * FROM ImagenetTM17").Rows(0)
+        Assert.Equal({2L, 3L, 4L}, Query("SELECT AutoNO FROM ImagenetTM17").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+        Dim row As DataRow = Query("SELECT * FROM ImagenetTM17").Rows(1)
         Assert.Equal({"MENU", "Demo.vbproj", "menu sample", "Demo"}, {row("category"), row("Memo1"), row("Memo2"), row("Memo3")})
         Using capture As New ZipArchive(New IO.MemoryStream(DirectCast(row("BinData"), Byte())))
             Using jpeg As Image = Image.FromStream(capture.Entries.Single().Open())
@@ -62,7 +71,8 @@ Public Class RegistrationTests
     End Sub
 
     <Fact>
-    Sub StepsAskForFileAndType()
+    Sub StepsAskForFileTypeAndCapture()
+        UseDatabaseCopy()
         Dim root As String = MakeSolutionFolder()
         RunUI(Sub()
                   Dim mente As New FrmMente
@@ -80,8 +90,15 @@ Public Class RegistrationTests
                   Assert.False(mente.Step4_cmd.Enabled)
                   mente.Step4_cmd.Enabled = True
                   Assert.Equal({"素材データの登録タイプを選択して下さい。"}, Messages(Sub() mente.Step4_cmd.PerformClick()))
+                  ' Step3 empties the clipboard, and Step4 then finds no capture to register.
+                  mente.In_TypeStyle.SelectedItem = "メニュー"
+                  Assert.Empty(Messages(Sub() mente.Step3_cmd.PerformClick()))
+                  Assert.Equal({"画面コピーを取得して下さい。"}, Messages(Sub() mente.Step4_cmd.PerformClick()))
+                  Assert.True(mente.Step4_cmd.Enabled)
                   mente.Dispose()
               End Sub)
+        Assert.Equal(0, Query("SELECT * FROM ImagenetTM17").Rows.Count)
+        Assert.Empty(IO.Directory.GetFiles(ApriPath & "/Tmp"))
     End Sub
 
     <Fact>
