@@ -528,6 +528,7 @@ Public Class FrmMente
         End Using
 
         'DBファイルへの接続を閉じる
+        cmd.Dispose()
         conn.Close()
 
         MsgBox("DB Create END")
