@@ -586,14 +586,18 @@ Public Class FrmMente
         conn.Open()
         Dim command = New SQLiteCommand("Delete FROM ImagenetTM17 WHERE FileName = @FileName", conn)
         ' TextBox1 must hold the zero-padded number used by DataAdd. "042" matches "File_042.jpg",
-        ' but "42" matches no row.
+        ' but "42" matches no row, and the message then says that none was found.
         command.Parameters.AddWithValue("@FileName", "File_" & Trim(TextBox1.Text) & ".jpg")
 
-        command.ExecuteNonQuery()
+        Dim deleted As Integer = command.ExecuteNonQuery()
         'オブジェクトの破棄
         command.Dispose()
         conn.Close()
-        MsgBox("File_" & TextBox1.Text & ".jpg　が削除されました。")
+        If deleted = 0 Then
+            MsgBox("File_" & TextBox1.Text & ".jpg　は登録されていません。")
+        Else
+            MsgBox("File_" & TextBox1.Text & ".jpg　が削除されました。")
+        End If
         TextBox1.Text = String.Empty
     End Sub
 

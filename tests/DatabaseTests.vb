@@ -63,7 +63,7 @@ Public Class DatabaseTests
                   mente.TextBox1.Text = "002"
                   Assert.Equal({"File_002.jpg　が削除されました。"}, Messages(Sub() mente.Button1.PerformClick()))
                   mente.TextBox1.Text = "2"
-                  Messages(Sub() mente.Button1.PerformClick())
+                  Assert.Equal({"File_2.jpg　は登録されていません。"}, Messages(Sub() mente.Button1.PerformClick()))
                   mente.Dispose()
               End Sub)
         Assert.Equal({"File_001.jpg", "File_003.jpg"}, Query("SELECT FileName FROM ImagenetTM17").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
