@@ -121,6 +121,15 @@ Public Class SHAPES
 
 #Region "Shape Drawing"
     ''' <summary>
+    ''' Sets the Region to gp, then frees gp and the Region it replaces, which nothing uses any more.
+    ''' </summary>
+    Private Sub SetShapeRegion(ByVal gp As Drawing2D.GraphicsPath)
+        Dim replaced As Region = Region
+        Region = New Region(gp)
+        If replaced IsNot Nothing Then replaced.Dispose()
+        gp.Dispose()
+    End Sub
+    ''' <summary>
     ''' DRAWS A HEXAGON
     ''' </summary>
     Private Sub Drawhex()
@@ -146,11 +155,7 @@ Public Class SHAPES
             gp.AddPolygon(pointArray)
             ' The Region clips both painting and mouse hit-testing to the polygon, so clicks
             ' outside the shape do not reach this control.
-            Dim replaced As Region = Region
-            Region = New Region(gp)
-            ' The Region it replaces is no longer used, so it is freed here.
-            If replaced IsNot Nothing Then replaced.Dispose()
-            gp.Dispose()
+            SetShapeRegion(gp)
         Catch ex As Exception
 
         End Try
@@ -164,10 +169,7 @@ Public Class SHAPES
             Dim rc As New Rectangle(0, 0, Width, Height)
             gp.AddEllipse(rc)
 
-            Dim replaced As Region = Region
-            Region = New Region(gp)
-            If replaced IsNot Nothing Then replaced.Dispose()
-            gp.Dispose()
+            SetShapeRegion(gp)
         Catch ex As Exception
 
         End Try
@@ -185,10 +187,7 @@ Public Class SHAPES
                 New Point(0, Height)
             }
             gp.AddPolygon(pointArray)
-            Dim replaced As Region = Region
-            Region = New Region(gp)
-            If replaced IsNot Nothing Then replaced.Dispose()
-            gp.Dispose()
+            SetShapeRegion(gp)
         Catch ex As Exception
 
         End Try
@@ -202,10 +201,7 @@ Public Class SHAPES
             Dim rc As New Rectangle(0, 0, Width, Height)
 
             gp.AddRectangle(rc)
-            Dim replaced As Region = Region
-            Region = New Region(gp)
-            If replaced IsNot Nothing Then replaced.Dispose()
-            gp.Dispose()
+            SetShapeRegion(gp)
         Catch ex As Exception
 
         End Try
