@@ -69,9 +69,8 @@ Public Class FrmMente
                 PictureSave.Image = IData.GetData(DataFormats.Bitmap)
                 Application.DoEvents()
 
-                ' The capture is written to the same path that ImageFileName holds.
-                ' FixedAspectRatioResizing reads it back from there.
-                Using fs As New FileStream(ApriPath & "\Temp\TempFig.jpg", FileMode.Create)
+                ' FixedAspectRatioResizing reads the capture back from ImageFileName.
+                Using fs As New FileStream(ImageFileName, FileMode.Create)
                     PictureSave.Image.Save(fs, System.Drawing.Imaging.ImageFormat.Jpeg)
                 End Using
                 Application.DoEvents()
@@ -82,8 +81,8 @@ Public Class FrmMente
                     PictureSave.Height = 10
 
                     PictureSave.Image = FixedAspectRatioResizing(ImageFileName)
-                    Call Kill(ApriPath & "\Temp\TempFig.jpg")
-                    Using fs As New FileStream(ApriPath & "\Temp\TempFig.jpg", FileMode.Create)
+                    Call Kill(ImageFileName)
+                    Using fs As New FileStream(ImageFileName, FileMode.Create)
                         PictureSave.Image.Save(fs, System.Drawing.Imaging.ImageFormat.Jpeg)
                     End Using
                     Application.DoEvents()
@@ -145,8 +144,8 @@ Public Class FrmMente
     End Function
 
     Sub DataAdd()
-        Dim Cn As New SQLiteConnection
-        Dim CM As New SQLiteCommand
+        Dim Cn As SQLiteConnection
+        Dim CM As SQLiteCommand
 
         Dim TmpDir As String = ApriPath & "\Tmp"
 
@@ -156,7 +155,7 @@ Public Class FrmMente
 
         ' Memo3 gets the name of the folder that holds the solution. For
         ' "C:\Samples\Demo\Demo.sln" this is "Demo".
-        Dim Folder As String = (Path.GetFileName(Path.GetDirectoryName(FilePath)))
+        Dim Folder As String = Path.GetFileName(Path.GetDirectoryName(FilePath))
 
         'Zip圧縮を行う。
         Call Image_Data_ZIP()
@@ -176,7 +175,7 @@ Public Class FrmMente
         ' The new FileName number is one past the highest in use, not AutoNO, so a deleted record's
         ' gap is not filled: after "File_041.jpg" the name is "File_042.jpg". D3 pads to at least
         ' three digits, so after 999 comes "File_1000.jpg".
-        Dim count As Integer = CM.ExecuteScalar() + 1
+        Dim nextNumber As Integer = CM.ExecuteScalar() + 1
         ' オブジェクトの破棄
         CM.Dispose()
 
@@ -195,7 +194,7 @@ Public Class FrmMente
 
         '-------------------------------------------------------
         command.Parameters.Add("@FileName", System.Data.DbType.AnsiString)
-        command.Parameters("@FileName").Value = "File_" & String.Format("{0:D3}", count) & ".jpg"
+        command.Parameters("@FileName").Value = "File_" & String.Format("{0:D3}", nextNumber) & ".jpg"
 
         command.Parameters.Add("@VBP", System.Data.DbType.Binary)
 
@@ -204,7 +203,7 @@ Public Class FrmMente
         Array.Resize(vbpData, stream.Length)
         stream.Read(vbpData, 0, stream.Length)
         stream.Close()
-        Debug.WriteLine("File_" & String.Format("{0:D3}", count) & ".jpg")
+        Debug.WriteLine("File_" & String.Format("{0:D3}", nextNumber) & ".jpg")
         command.Parameters("@VBP").Value = vbpData
         '-------------------------------------------------------
         command.Parameters.Add("@Memo1", System.Data.DbType.AnsiString)
@@ -259,11 +258,7 @@ Public Class FrmMente
             Dim rootNode As New TreeNode
 
             ' ドライブ名（トップディレクトリ配下全てのパス）
-            Dim strDirText As String = String.Empty
-            strDirText = String.Format("{0}", dr.Name)
-
-            strDirText = Replace(strDirText, "\", "")
-            rootNode.Text = strDirText
+            rootNode.Text = Replace(dr.Name, "\", "")
 
             ' ノードのキーにドライブのフルパスを記録
             rootNode.Name = dr.Name
@@ -348,7 +343,6 @@ Public Class FrmMente
         If currents IsNot Nothing Then
             For Each c As DirectoryInfo In currents
                 Dim currentNode As New TreeNode
-                Dim strDirText As String = String.Empty
                 currentNode.Text = c.Name
                 currentNode.Name = c.FullName
                 node.Nodes.Add(AddChildNodes(currentNode, True))
@@ -482,7 +476,6 @@ Public Class FrmMente
 
     Private Sub LvFiles_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvFiles.SelectedIndexChanged
         Dim lvItem As ListViewItem
-        lvItem = New ListViewItem()
 
         If lvFiles.SelectedItems.Count = 0 Then Exit Sub
         lvItem = lvFiles.SelectedItems(0)
@@ -579,9 +572,6 @@ Public Class FrmMente
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim Cn As New SQLiteConnection
-        Dim CM As New SQLiteCommand
-
         conn = New SQLiteConnection With {.ConnectionString = "Version=3;Data Source=" & DB_Path & ";"}
         conn.Open()
         Dim command = New SQLiteCommand("Delete FROM ImagenetTM17 WHERE FileName = @FileName", conn)
@@ -602,9 +592,6 @@ Public Class FrmMente
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-
-        Dim Cn As New SQLiteConnection
-        Dim CM As New SQLiteCommand
 
         conn = New SQLiteConnection With {.ConnectionString = "Version=3;Data Source=" & DB_Path & ";"}
         conn.Open()
@@ -674,20 +661,15 @@ Public Class FrmMente
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim Cn As New SQLiteConnection
-        Dim CM As New SQLiteCommand
-
         conn = New SQLiteConnection With {.ConnectionString = "Version=3;Data Source=" & DB_Path & ";"}
         conn.Open()
 
         Dim command As SQLiteCommand = New SQLiteCommand("select * FROM ImagenetTM17 order by AutoNO", conn)
         Dim dr As SQLiteDataReader = command.ExecuteReader()
         Dim i As Integer = 0
-        Dim tmp As String = ""
         If dr.HasRows Then
             While dr.Read
                 i = i + 1
-                tmp = ApriPath & "\Tmp\VB6.ZIP"
                 Dim hData() As Byte = dr("VBP")
 
                 If hData.Length = 0 Then
