@@ -32,7 +32,7 @@ Public Class MyButton
     Private _ClickColor2 As Color = Color.SkyBlue 'Default Color.
     Private _BorderColor1 As Color = Color.Black 'Default Color.
     Private _BorderColor2 As Color = Color.Blue 'Default Color.
-    Private _FontColor2 As Color = Color.Black
+    Private _FontHoverColor As Color = Color.Black
     ''' <summary>
     ''' Backing field for the Font override. Because the base Font is bypassed, this control does
     ''' not take its font from the parent.
@@ -131,10 +131,10 @@ Public Class MyButton
     End Property
     Public Property FontHoverColor As Color
         Get
-            Return _FontColor2
+            Return _FontHoverColor
         End Get
         Set(c As Color)
-            _FontColor2 = c
+            _FontHoverColor = c
             Me.Invalidate()
         End Set
     End Property
@@ -161,10 +161,10 @@ Public Class MyButton
         'Image Layout Point
         Dim X2 As New Integer, Y2 As New Integer
 
-        'Text Position Location.
-        Dim TextLocation As Drawing.StringFormat
+        'Text Format.
+        Dim TextFormat As Drawing.StringFormat
         ' NoWrap keeps the text on one line, matching the single measured height used to place it.
-        TextLocation = New StringFormat(StringFormatFlags.NoWrap)
+        TextFormat = New StringFormat(StringFormatFlags.NoWrap)
         'Button Gradient Brushes.
         'Background Color.
 
@@ -173,17 +173,17 @@ Public Class MyButton
         ' Every gradient runs from y = 0 to Height, so colour 1 is at the top and colour 2 at the
         ' bottom.
         Dim MouseLeave1 As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), _FillColor1, _FillColor2)
-        'Border Color.
-        Dim MouseLeave2 As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), Me.ForeColor, Me.ForeColor)
         'Font Color.
-        Dim MouseHoverFont As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), _FontColor2, _FontColor2)
+        Dim MouseLeaveFont As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), Me.ForeColor, Me.ForeColor)
+        'Font Hover Color.
+        Dim MouseHoverFont As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), _FontHoverColor, _FontHoverColor)
         'Background Down Color.
         Dim MouseDown1 As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), _ClickColor1, _ClickColor2)
 
         ' With HotkeyPrefix.Show the first "&" is drawn as an underline under the next character,
         ' not as a glyph. That is why only the first "&" is removed before measuring, e.g. "&Save"
         ' is measured as "Save".
-        TextLocation.HotkeyPrefix = System.Drawing.Text.HotkeyPrefix.Show
+        TextFormat.HotkeyPrefix = System.Drawing.Text.HotkeyPrefix.Show
         '------------------------------------------------------------------
         If Me.Text.IndexOf("&") = -1 Then
             'No Special Character Found for Mnemonics.
@@ -207,33 +207,33 @@ Public Class MyButton
                 X1 = Convert.ToInt32(Me.Width / 2) - Convert.ToInt32(TextRectangle.Width / 2)
                 ' Bottom alignment leaves a 2 px margin. Example: Height 56 and text height 14
                 ' give 56 - 14 - 2 = 40.
-                Y1 = Convert.ToInt32(Me.Height) - Convert.ToInt32(TextRectangle.Height) - 2
+                Y1 = Me.Height - Convert.ToInt32(TextRectangle.Height) - 2
             Case ContentAlignment.BottomLeft
-                X1 = Convert.ToInt32(1)
-                Y1 = Convert.ToInt32(Me.Height) - Convert.ToInt32(TextRectangle.Height) - 2
+                X1 = 1
+                Y1 = Me.Height - Convert.ToInt32(TextRectangle.Height) - 2
             Case ContentAlignment.BottomRight
                 ' Right alignment sets the text flush with the right edge with no margin, while
                 ' left alignment starts at 1 px.
-                X1 = Convert.ToInt32(Me.Width) - Convert.ToInt32(TextRectangle.Width)
-                Y1 = Convert.ToInt32(Me.Height) - Convert.ToInt32(TextRectangle.Height) - 2
+                X1 = Me.Width - Convert.ToInt32(TextRectangle.Width)
+                Y1 = Me.Height - Convert.ToInt32(TextRectangle.Height) - 2
             Case ContentAlignment.MiddleCenter
                 X1 = Convert.ToInt32(Me.Width / 2) - Convert.ToInt32(TextRectangle.Width / 2)
                 ' Example: Height 56 and text height 14 give 28 - 7 = 21.
                 Y1 = Convert.ToInt32(Me.Height / 2) - Convert.ToInt32(TextRectangle.Height / 2)
             Case ContentAlignment.MiddleLeft
-                X1 = Convert.ToInt32(1)
+                X1 = 1
                 Y1 = Convert.ToInt32(Me.Height / 2) - Convert.ToInt32(TextRectangle.Height / 2)
             Case ContentAlignment.MiddleRight
-                X1 = Convert.ToInt32(Me.Width) - Convert.ToInt32(TextRectangle.Width)
+                X1 = Me.Width - Convert.ToInt32(TextRectangle.Width)
                 Y1 = Convert.ToInt32(Me.Height / 2) - Convert.ToInt32(TextRectangle.Height / 2)
             Case ContentAlignment.TopCenter
                 X1 = Convert.ToInt32(Me.Width / 2) - Convert.ToInt32(TextRectangle.Width / 2)
                 Y1 = 1
             Case ContentAlignment.TopLeft
-                X1 = Convert.ToInt32(1)
+                X1 = 1
                 Y1 = 1
             Case ContentAlignment.TopRight
-                X1 = Convert.ToInt32(Me.Width) - Convert.ToInt32(TextRectangle.Width)
+                X1 = Me.Width - Convert.ToInt32(TextRectangle.Width)
                 Y1 = 1
         End Select
 
@@ -246,30 +246,30 @@ Public Class MyButton
                 Case ContentAlignment.BottomCenter
                     X2 = Convert.ToInt32(Me.Width / 2) - Convert.ToInt32(Image.Width / 2)
                     ' Example: Height 56 and image height 16 give 56 - 16 - 5 = 35.
-                    Y2 = Convert.ToInt32(Me.Height) - Convert.ToInt32(Image.Height) - 5
+                    Y2 = Me.Height - Image.Height - 5
                 Case ContentAlignment.BottomLeft
-                    X2 = Convert.ToInt32(5)
-                    Y2 = Convert.ToInt32(Me.Height) - Convert.ToInt32(Image.Height) - 5
+                    X2 = 5
+                    Y2 = Me.Height - Image.Height - 5
                 Case ContentAlignment.BottomRight
-                    X2 = Convert.ToInt32(Me.Width) - Convert.ToInt32(Image.Width) - 5
-                    Y2 = Convert.ToInt32(Me.Height) - Convert.ToInt32(Image.Height) - 5
+                    X2 = Me.Width - Image.Width - 5
+                    Y2 = Me.Height - Image.Height - 5
                 Case ContentAlignment.MiddleCenter
                     X2 = Convert.ToInt32(Me.Width / 2) - Convert.ToInt32(Image.Width / 2)
                     Y2 = Convert.ToInt32(Me.Height / 2) - Convert.ToInt32(Image.Height / 2)
                 Case ContentAlignment.MiddleLeft
-                    X2 = Convert.ToInt32(5)
+                    X2 = 5
                     Y2 = Convert.ToInt32(Me.Height / 2) - Convert.ToInt32(Image.Height / 2)
                 Case ContentAlignment.MiddleRight
-                    X2 = Convert.ToInt32(Me.Width) - Convert.ToInt32(Image.Width) - 5
+                    X2 = Me.Width - Image.Width - 5
                     Y2 = Convert.ToInt32(Me.Height / 2) - Convert.ToInt32(Image.Height / 2)
                 Case ContentAlignment.TopCenter
                     X2 = Convert.ToInt32(Me.Width / 2) - Convert.ToInt32(Image.Width / 2)
                     Y2 = 5
                 Case ContentAlignment.TopLeft
-                    X2 = Convert.ToInt32(5)
+                    X2 = 5
                     Y2 = 5
                 Case ContentAlignment.TopRight
-                    X2 = Convert.ToInt32(Me.Width) - Convert.ToInt32(Image.Width) - 5
+                    X2 = Me.Width - Image.Width - 5
                     Y2 = 5
             End Select
         End If
@@ -290,7 +290,7 @@ Public Class MyButton
                     pevent.Graphics.DrawImage(Image, New Point(X2 + 2, Y2 + 2))
                 End If
 
-                pevent.Graphics.DrawString(Me.Text, Font, MouseHoverFont, X1 + 2, Y1 + 2, TextLocation)
+                pevent.Graphics.DrawString(Me.Text, Font, MouseHoverFont, X1 + 2, Y1 + 2, TextFormat)
 
 
             ' Hover uses the hover gradient, the focus border colour and FontHoverColor for text.
@@ -303,7 +303,7 @@ Public Class MyButton
                     pevent.Graphics.DrawImage(Image, New Point(X2, Y2))
                 End If
 
-                pevent.Graphics.DrawString(Me.Text, Font, MouseHoverFont, X1, Y1, TextLocation)
+                pevent.Graphics.DrawString(Me.Text, Font, MouseHoverFont, X1, Y1, TextFormat)
 
             ' The normal look uses the normal gradient, BorderColor and ForeColor for text.
             Case MouseState.MouseLeave
@@ -315,7 +315,7 @@ Public Class MyButton
                     pevent.Graphics.DrawImage(Image, New Point(X2, Y2))
                 End If
 
-                pevent.Graphics.DrawString(Me.Text, Font, MouseLeave2, X1, Y1, TextLocation)
+                pevent.Graphics.DrawString(Me.Text, Font, MouseLeaveFont, X1, Y1, TextFormat)
 
             Case MouseState.MouseUp
                 ' Only a release directly after a press keeps the hover look. Down, leave, up
@@ -329,7 +329,7 @@ Public Class MyButton
                         pevent.Graphics.DrawImage(Image, New Point(X2, Y2))
                     End If
 
-                    pevent.Graphics.DrawString(Me.Text, Font, MouseHoverFont, X1, Y1, TextLocation)
+                    pevent.Graphics.DrawString(Me.Text, Font, MouseHoverFont, X1, Y1, TextFormat)
 
                 Else
                     pevent.Graphics.FillRectangle(MouseLeave1, ClientRectangle)
@@ -340,17 +340,17 @@ Public Class MyButton
                         pevent.Graphics.DrawImage(Image, New Point(X2, Y2))
                     End If
 
-                    pevent.Graphics.DrawString(Me.Text, Font, MouseLeave2, X1, Y1, TextLocation)
+                    pevent.Graphics.DrawString(Me.Text, Font, MouseLeaveFont, X1, Y1, TextFormat)
 
                 End If
         End Select
 
         MouseHover1.Dispose()
         MouseLeave1.Dispose()
-        MouseLeave2.Dispose()
+        MouseLeaveFont.Dispose()
         MouseHoverFont.Dispose()
         MouseDown1.Dispose()
-        TextLocation.Dispose()
+        TextFormat.Dispose()
     End Sub
 
     Protected Overrides Sub OnMouseEnter(e As EventArgs)
