@@ -140,7 +140,7 @@ Public Class GradiantButton
         _sizef = e.Graphics.MeasureString(_Text, textFont)
         ' Centres the measured text. For Width 62 and text width 40: 31 - 20 = 11. Convert.ToInt32
         ' rounds halves to even, so 12.5 becomes 12.
-        e.Graphics.DrawString(_Text, textFont, _TextBrush, CInt(System.Convert.ToInt32(Me.Width / 2) - System.Convert.ToInt32(_sizef.Width / 2)), CInt(System.Convert.ToInt32(Me.Height / 2) - System.Convert.ToInt32(_sizef.Height / 2)))
+        e.Graphics.DrawString(_Text, textFont, _TextBrush, System.Convert.ToInt32(Me.Width / 2) - System.Convert.ToInt32(_sizef.Width / 2), System.Convert.ToInt32(Me.Height / 2) - System.Convert.ToInt32(_sizef.Height / 2))
         _hoverFillBrush.Dispose()
         _fillBrush.Dispose()
         _TextBrush.Dispose()
