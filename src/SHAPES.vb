@@ -1,10 +1,5 @@
 Imports System.Drawing.Drawing2D
 Imports System.ComponentModel
-Imports System.Drawing.Text
-Imports System.ComponentModel.Design
-Imports System.Drawing.Imaging
-Imports System.Drawing.Image
-Imports System.Windows.Forms.Cursors
 
 #Region "SHAPE BUTTON CLASS"
 ''' <summary>
@@ -296,9 +291,9 @@ Public Class SHAPES
             Dim grad As New LinearGradientBrush(New Rectangle(0, 0, Width, Height), Me.m_gColor1, Me.m_gcolor2, CType(Me.m_gmode, System.Drawing.Drawing2D.LinearGradientMode))
             ' CreateGraphics draws immediately, outside the paint cycle. OnPaint paints the same
             ' fill again on the next repaint.
-            Dim e = CreateGraphics()
-            e.FillRegion(grad, Region)
-            e.Dispose()
+            Dim g = CreateGraphics()
+            g.FillRegion(grad, Region)
+            g.Dispose()
             grad.Dispose()
         Catch ex As Exception
 
@@ -307,9 +302,9 @@ Public Class SHAPES
     Private Sub Paintsolid()
         Try
             Dim sol As New SolidBrush(MyBase.BackColor)
-            Dim e = CreateGraphics()
-            e.FillRegion(sol, Region)
-            e.Dispose()
+            Dim g = CreateGraphics()
+            g.FillRegion(sol, Region)
+            g.Dispose()
             sol.Dispose()
         Catch ex As Exception
 
