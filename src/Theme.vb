@@ -126,15 +126,15 @@ Public Class Theme
         PictureBox3.Left = lWidth - 95
         PictureBox3.Top = 10
     End Sub
-    Sub SethWndRgn(ByRef hWnd As Form)
+    Sub SethWndRgn(ByRef HostForm As Form)
         Dim Win2Width As Integer
         Dim Win2Height As Integer
         Dim hRgn As Integer
         Dim tRgn As Integer
         Dim Y As Integer
 
-        Win2Width = hWnd.Width
-        Win2Height = hWnd.Height
+        Win2Width = HostForm.Width
+        Win2Height = HostForm.Height
 
         ' Builds the form's shape one pixel row at a time, with the size taken from the form.
         ' CreateRectRgn leaves out the right and bottom edges, so each
@@ -299,7 +299,7 @@ Public Class Theme
         DeleteObject(tRgn)
 
         ' Once SetWindowRgn succeeds the window owns the region, so only a refused one is freed.
-        Dim applied As Integer = SetWindowRgn(hWnd.Handle.ToInt32(), hRgn, True)
+        Dim applied As Integer = SetWindowRgn(HostForm.Handle.ToInt32(), hRgn, True)
 
         ' Starts hover polling of the buttons.
         TimerTheme.Enabled = True
@@ -371,45 +371,45 @@ Public Class Theme
         Me.FindForm.Close()
     End Sub
     Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseUp
-        Dim hWnd As Form
+        Dim HostForm As Form
         If m_MaxButton = False Then
         Else
             TimerTheme.Enabled = True
             Call Timeout(0.1)
-            hWnd = Me.FindForm
+            HostForm = Me.FindForm
             ' Bounds are saved only on the first maximize, so a second click cannot overwrite them
             ' with the full-screen size.
             If SetMaxRes Then
             Else
                 SetMaxRes = True
-                hTop = hWnd.Top
-                hLeft = hWnd.Left
-                hWidth = hWnd.Width
-                hHeight = hWnd.Height
+                hTop = HostForm.Top
+                hLeft = HostForm.Left
+                hWidth = HostForm.Width
+                hHeight = HostForm.Height
                 PictureBox1.Visible = False
                 PictureBox2.Visible = True
                 ' Always fills the primary screen's full bounds at 0,0, whichever screen the form
                 ' is on.
-                hWnd.SetBounds(0, 0, Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
+                HostForm.SetBounds(0, 0, Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
             End If
-            hWnd = Nothing
+            HostForm = Nothing
         End If
     End Sub
 
     Private Sub PictureBox2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseUp
-        Dim hWnd As Form
+        Dim HostForm As Form
         TimerTheme.Enabled = True
         Call Timeout(0.1)
-        hWnd = Me.FindForm
+        HostForm = Me.FindForm
         ' Restores only after a maximize through PictureBox1, using the bounds saved there.
         If Not SetMaxRes Then
         Else
             SetMaxRes = False
             PictureBox1.Visible = True
             PictureBox2.Visible = False
-            hWnd.SetBounds(hLeft, hTop, hWidth, hHeight)
+            HostForm.SetBounds(hLeft, hTop, hWidth, hHeight)
         End If
-        hWnd = Nothing
+        HostForm = Nothing
     End Sub
 
     Private Sub PictureBox3_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox3.MouseUp
