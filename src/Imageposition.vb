@@ -10,33 +10,33 @@ Public Class Imageposition
         Try
             Dim picwidth, picheight, imgwidth, imgheight As Integer
             Dim oran As Double
-            Dim wh, wt As Integer
+            Dim panelwidth, panelheight As Integer
             imgwidth = picResim.Image.Width
             imgheight = picResim.Image.Height
             oran = imgwidth / imgheight 'Resmin ideal oranlarını buluyoruz.
             'Resim küçük yada büyük olsun biz sığdırdığımız alanın oranını dikkate alıyoruz.
-            wh = picPanel.Width
-            wt = picPanel.Height
+            panelwidth = picPanel.Width
+            panelheight = picPanel.Height
             ' Tall images fit the panel height first, others the width; the other side is then
             ' clamped if it still overflows.
             If imgwidth < imgheight Then
                 'Boyutların küçük olduğu tarafı ayarladığım panelBox'ın buyuk olan tarafına referans alalım ki uzamasın.
                 'Buyutmece yapalım
-                picResim.Height = wt
+                picResim.Height = panelheight
                 ' Image 300x600 (ratio 0.5) in a 400x200 panel: height 200, width 100.
                 picResim.Width = CInt(picResim.Height * oran)
-                If picResim.Width > wh Then
+                If picResim.Width > panelwidth Then
                     'eğer genişlik panelden daha büyükse o zaman genişliği referans alalım.
-                    picResim.Width = wh
+                    picResim.Width = panelwidth
                     picResim.Height = CInt(picResim.Width / oran)
                 End If
             Else
                 'Buyutmece yapalım
-                picResim.Width = wh
+                picResim.Width = panelwidth
                 picResim.Height = CInt(picResim.Width / oran)
-                If picResim.Height > wt Then
+                If picResim.Height > panelheight Then
                     'eğer yükseklik panelden daha büyükse o zaman yüksekliği referans alalım.
-                    picResim.Height = wt
+                    picResim.Height = panelheight
                     picResim.Width = CInt(picResim.Height * oran)
                 End If
             End If
@@ -49,8 +49,8 @@ Public Class Imageposition
             Dim x, y As Integer
             ' Left and Top are in the parent's coordinates, so this centres within picPanel only
             ' when picPanel is the parent. Panel 400, picture 100: x = 150.
-            x = CInt((wh - picwidth) / 2.0)
-            y = CInt((wt - picheight) / 2.0)
+            x = CInt((panelwidth - picwidth) / 2.0)
+            y = CInt((panelheight - picheight) / 2.0)
             picResim.Left = x
             picResim.Top = y
 
@@ -58,8 +58,5 @@ Public Class Imageposition
         Catch
             'kuç kalsın
         End Try
-
-        Return
-
     End Sub
 End Class
