@@ -357,14 +357,14 @@ Public Class FrmMente
         Dim dir As New DirectoryInfo(e.Node.Name)
         'nameがフルパスなのでTextプロパティの対象フォルダの内容物を取得
 
-        Dim dirs As FileInfo() = Nothing
+        Dim files As FileInfo() = Nothing
         Try
-            dirs = dir.GetFiles()
+            files = dir.GetFiles()
         Catch
         End Try
 
-        If dirs Is Nothing Then Exit Sub
-        For Each c In dirs
+        If files Is Nothing Then Exit Sub
+        For Each c In files
             lvFiles.Items.Add(c.Name)
         Next
     End Sub
